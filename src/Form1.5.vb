@@ -562,7 +562,7 @@ Recalc:
         End If
     End Sub
 
-    Private Sub Form1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Form1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Click
         TextBox1.Visible = True
     End Sub
 

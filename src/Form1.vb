@@ -217,6 +217,14 @@ Partial Public Class Form1
     Dim jibLength As Double
     Dim dipperLength As Double
 
+    ' DoCalc's working values: the height it steps through (DoArm's dblHeight is the arm's own),
+    ' the arc ends shown, the lowest capacity and the pose that gave it.
+    Dim m, n, q, s As String
+    Dim dblHeight, Rmin, hgtmax, mHmin, lblstate As Double
+    Dim SavedSlew, SavedCant, SavedGrad, SavedPreBoomA, SavedForeBoomA, SavedEitherDipperA, SavedAltDipperA As Double
+    Dim Result, flagNotification As Boolean
+    Dim pressureltd, hgtBackrestrict, arcfound, arcWidth, gnStart, gntmp As Integer
+
     ''' <summary>
     ''' This holds an operating-system process handle. It stays Nothing until a process is assigned.
     ''' </summary>
@@ -246,5 +254,29 @@ Partial Public Class Form1
     ''' </summary>
     Private errorProvider1 As ErrorProvider
 
+    Public Sub New()
+        InitializeComponent()
+        ArcCream = Color.FromArgb(255, 250, 205)
+        ArcPink = Color.Pink
+        ArcGreen = Color.LimeGreen
+        ArcSalmon = Color.Salmon
+        ArcOrange = Color.Orange
+        ArcFillPink = New SolidBrush(ArcPink)
+        ArcFillCream = New SolidBrush(ArcCream)
+        ArcFillSalmon = New SolidBrush(ArcSalmon)
+        ArcFillGreen = New SolidBrush(ArcGreen)
+        ArcFillOrange = New SolidBrush(ArcOrange)
+        dotted = New Pen(Color.Black)
+        walldot = New Pen(Color.Blue)
+        ' The dial that picResult_Paint draws, and the stub-limited arc inside it.
+        picBox = New Rectangle(12, 32, 310, 310)
+        picBoxStab = New Rectangle(67, 87, 200, 200)
+        ' DoCalc keeps copies of each slew at +360 and +720 for the arc scan.
+        Gn = New Boolean(1079) {}
+        GntoRd = New Integer(359) {}
+        RdtoGn = New Integer(359) {}
+        GnWid = New Integer(359) {}
+        errorProvider1 = New ErrorProvider(Me)
+    End Sub
 
 End Class
