@@ -2,6 +2,9 @@ Imports System.Collections.Concurrent
 Imports System.Reflection
 Imports System.Threading
 
+' The forms share one thread and the modules' globals, so the tests run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Every form lives on one thread, to which the tests hand their work. A timer there answers each
 ''' dialog that opens as a user would, and notes what the message boxes and the startup screen said.
@@ -33,6 +36,10 @@ Friend Module Ui
                          Catch ex As Exception
                              failure = ex
                          Finally
+                             ' No form of one test may go on ticking in the next.
+                             For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                 form.Dispose()
+                             Next
                              done.Set()
                          End Try
                      End Sub)
