@@ -258,6 +258,11 @@ Partial Public Class Form1
         Try
             helpProcess = New System.Diagnostics.Process
             helpProcess.StartInfo.FileName = helpFileName
+            ' Mono's shell execute opens no documents, so xdg-open hands the guide to the viewer.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                helpProcess.StartInfo.Arguments = """" & helpFileName & """"
+                helpProcess.StartInfo.FileName = "xdg-open"
+            End If
             helpProcess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
             ' Exited is only raised when EnableRaisingEvents is True.
             helpProcess.EnableRaisingEvents = True
