@@ -25,13 +25,15 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub WithoutDataDatTheCodeSaysSo()
+    Public Sub WithoutDataDatOrTheStartupFileTheCodeSaysSo()
         Ui.Run(Sub()
                    Dim folder As String = SampleMachine()
                    File.Delete(Path.Combine(folder, "data.dat"))
+                   File.Delete(Path.Combine(folder, "NORVINIX Capacity Planner Startup.rtf"))
                    Dim planner As Form1 = StartPlanner(folder)
                    Assert.StartsWith("No file data.dat to read in", Said(0))
-                   Assert.Equal("File data.dat is missing", Said(1))
+                   Assert.Equal({"File data.dat is missing", "NORVINIX Capacity Planner Startup file not found"}, Said.Skip(1).Take(2))
+                   Assert.True(planner.Enabled)
                    planner.Close()
                End Sub)
     End Sub
