@@ -233,7 +233,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub resetPicResult()
-        For i As Integer = 0 To 359
+        For i As Integer = 0 To UBound(Gn)
             Gn(i) = False
         Next
         picResult.Refresh()

@@ -66,6 +66,29 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub ANarrowerSlewRangeAfterAFullCircleFindsTheArcsOfAFreshStart()
+        Ui.Run(Sub()
+                   Dim planner As Form1 = StartPlanner(SampleMachine())
+                   Dim arcs As Func(Of String) =
+                       Function()
+                           planner.txtSlewMin.Text = "0"
+                           planner.txtSlewMax.Text = "200"
+                           Calculate(planner)
+                           Return planner.lblInfoA.Text & planner.lblArc1.Text & planner.lblArc2.Text
+                       End Function
+                   planner.chkSlow.Checked = False
+                   planner.txtPickLoad.Text = "2.50"
+                   planner.SetupTargetLoad()
+                   Dim fresh As String = arcs()
+                   Assert.StartsWith(" Two safe arcs", fresh)
+                   planner.btnFullCircle.PerformClick()
+                   Calculate(planner)
+                   Assert.Equal(fresh, arcs())
+                   planner.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TheDutyFollowsRailRoadStabilisersLulAndLoRail()
         Ui.Run(Sub()
                    Dim planner As Form1 = StartPlanner(SampleMachine())
