@@ -154,11 +154,12 @@ nextloop:
                 Case eFourDrill.dwJibSeg
                     secondsweep = secondsweep - Math.Atan2(dblAlp2Y, dblAlp2X) * (180.0# / Math.PI)
                 Case eFourDrill.dwAltLuff
-                    If dblAltStep > 0 Then
+                    If dblAltStep > 0 And dblFb = 0 Then
                         Try
-                            ' This uses the same dblAltStep and dblAltDb + dblExtnPos that
-                            ' DoRadHgt applies to the target in the jibhoriz option.
-                            secondsweepadj = Math.Atan(dblAltStep / (dblAltDb + dblExtnPos))  'Atan gives the opp./adj.
+                            ' Without a fore boom the last section solved is the line to the jib
+                            ' tip, which dblAltStep sets off the jib's own line, as in DoRadHgt4Ax.
+                            ' In the jibhoriz option it is the dipper, and the jib stays level.
+                            secondsweepadj = Math.Atan(dblAltStep / (dblAltDb + dblExtnPos)) * (180.0# / Math.PI) 'Atan gives the opp./adj.
                             secondsweep = secondsweep + secondsweepadj
                         Catch
                             'complete  imaginary number! and trap!
@@ -169,7 +170,7 @@ nextloop:
 
             ' This uses the saved best angles and recalculates, so the capacity figures shown
             ' match the chosen pose.
-            If dblMf <> 0 Then
+            If dblFb <> 0 Then
                 planning.SetAGlobs(firstsweep, firstsweepadj, secondsweep, 0.0#)
             Else
                 planning.SetAGlobs(firstsweep, 0.0#, firstsweepadj, secondsweep)
@@ -304,7 +305,7 @@ nextloop:
                     If dblAltStep > 0 Then
                         Try
                             Dim beta2 As Double
-                            beta2 = Math.Atan(dblAltStep / (dblAltDb + dblExtnPos))
+                            beta2 = Math.Atan(dblAltStep / (dblAltDb + dblExtnPos)) * (180.0# / Math.PI)
 
                             ' The offset goes into ah.angleB before it is stored, so both the
                             ' immediate result and the saved best pose carry it. No hook or jib

@@ -134,6 +134,35 @@ Public Class CalculationTests
     End Sub
 
     <Fact>
+    Public Sub TheJibPutsItsHookOnTheTarget()
+        Ui.Run(Sub()
+                   ' The sample machine with each calculation option that solves it differently, then
+                   ' a machine without a fore boom; the dual hydraulic limit is on in user.dat.
+                   For Each machine As KeyValuePair(Of String, planning.eCalcOptions) In {
+                           New KeyValuePair(Of String, planning.eCalcOptions)("", planning.eCalcOptions.full),
+                           New KeyValuePair(Of String, planning.eCalcOptions)("", planning.eCalcOptions.jibhoriz),
+                           New KeyValuePair(Of String, planning.eCalcOptions)("dblFb 0", planning.eCalcOptions.full)}
+                       Dim folder As String = SampleMachine()
+                       File.AppendAllText(Path.Combine(folder, "data.dat"), machine.Key & vbLf)
+                       Dim planner As Form1 = StartPlanner(folder)
+                       planner.radJib.Checked = True
+                       planning.fourboomCalcOpt = machine.Value
+                       planner.txtSlewMin.Text = "90"
+                       planner.txtSlewMax.Text = "90"
+                       planner.txtHeightMin.Text = "1.00"
+                       planner.txtHeightMax.Text = "1.00"
+                       planner.txtMaxLiftRadius.Text = "5.00"
+                       Calculate(planner)
+                       planning.fourboomCalcOpt = planning.eCalcOptions.full
+                       ' Angles are kept to 0.1°, which puts the hook up to a few cm off.
+                       Assert.InRange(dblXHook - planner.getStarttoEndArmX(5000, 1000), -30, 30)
+                       Assert.InRange(dblYHook - planner.getStarttoEndArmY(5000, 1000), -30, 30)
+                       planner.Close()
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CwtOutReadsTheAlternativeTables()
         Ui.Run(Sub()
                    Dim planner As Form1 = StartPlanner(SampleMachine())

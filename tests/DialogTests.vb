@@ -57,7 +57,8 @@ Public Class DialogTests
                    Assert.Contains(" Hook point          JIB, jib horizontal retracted", txtResult1)
                    Assert.Equal("JIB HORIZ", choose(Function(options) options.radJibHoriz, True))
                    Assert.Equal(planning.eCalcOptions.jibhoriz, fourboomCalcOpt)
-                   Assert.NotEqual(full, planner.lblRat.Text)
+                   ' The jib stays level.
+                   Assert.Equal("0", planner.txtJib.Text)
                    Assert.Equal("LONG RADIUS", choose(Function(options) options.radLongReach, True))
                    Assert.True(Val(planner.txtStub.Text) <= 30)
                    Assert.Equal("SHORT RADIUS", choose(Function(options) options.radShortReach, True))
