@@ -1563,7 +1563,7 @@ Module updates
                         If dwLoRail = 0 Then
                             dwDutyPerCent = dwDutyPerCentRlLkd2W
                         Else
-                            dwDutyPerCent = dwDutyLoRlUlkd
+                            dwDutyPerCent = dwDutyPerCentRlLkd2W
                         End If
 
                 End Select

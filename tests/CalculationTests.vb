@@ -122,6 +122,11 @@ Public Class CalculationTests
                    Assert.Equal(If(oneWheel, 4, 8), dwTipType)
                    Assert.Equal(If(oneWheel, 75, 66), dwDutyPerCent)
                    Assert.NotEqual(rail, locked)
+                   ' A machine whose two-wheel duty is the lower one, on lo rail.
+                   dwDutyPerCentRlLkd2W = 50
+                   lift(0, 0, 1, 0, 1)
+                   Assert.Equal(8, dwTipType)
+                   Assert.Equal(50, dwDutyPerCent)
                    Dim road As Double = lift(1, 0, 0, 0, 0)
                    Assert.Equal(75, dwDutyPerCent)
                    Assert.Equal(dblMlt * 0.75, road, 6)
