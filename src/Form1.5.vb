@@ -633,7 +633,7 @@ Recalc:
         Dim i As Double = 0
 
         ' On a bad value the box keeps its text and takes focus again.
-        If (System.Double.TryParse(txtHeightMin.Text, i)) Then
+        If (System.Double.TryParse(txtHeightMin.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, i)) Then
 
             txtHeightMin.Text = Format(Val(txtHeightMin.Text), "0.00")
 
@@ -646,7 +646,7 @@ Recalc:
     Private Sub txtHeightMax_leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtHeightMax.Leave
         Dim i As Double = 0
 
-        If (System.Double.TryParse(txtHeightMax.Text, i)) Then
+        If (System.Double.TryParse(txtHeightMax.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, i)) Then
 
             txtHeightMax.Text = Format(Val(txtHeightMax.Text), "0.00")
 
@@ -658,7 +658,7 @@ Recalc:
 
     Private Sub txtMaxLiftRadius_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles txtMaxLiftRadius.Leave
         Dim i As Double = 0
-        If (System.Double.TryParse(txtMaxLiftRadius.Text, i)) Then
+        If (System.Double.TryParse(txtMaxLiftRadius.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, i)) Then
 
             txtMaxLiftRadius.Text = Format(Val(txtMaxLiftRadius.Text), "0.00")
 

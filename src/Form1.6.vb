@@ -316,7 +316,7 @@ Partial Public Class Form1
 
     Private Sub txtPickLoad_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPickLoad.Leave
         Dim tmp As Double = 0
-        If Double.TryParse(txtPickLoad.Text, tmp) Then
+        If Double.TryParse(txtPickLoad.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, tmp) Then
             txtPickLoad.Text = Format(Val(txtPickLoad.Text), "0.00")
             SetupTargetLoad()
         Else
@@ -328,7 +328,7 @@ Partial Public Class Form1
 
     Private Sub txtAttachLoad_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAttachLoad.Leave
         Dim tmp As Double = 0
-        If Double.TryParse(txtAttachLoad.Text, tmp) Then
+        If Double.TryParse(txtAttachLoad.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, tmp) Then
             txtAttachLoad.Text = Format(Val(txtAttachLoad.Text), "0.00")
             SetupTargetLoad()
         Else
@@ -374,7 +374,7 @@ Partial Public Class Form1
     Private Sub txtCant_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCant.Leave
         Dim tmp As Double = 0
         ' Only the format is checked here; the value is not stored.
-        If Double.TryParse(txtCant.Text, tmp) Then
+        If Double.TryParse(txtCant.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, tmp) Then
             'ok
         Else
             frmMsg.Show("Invalid Rail CANT Value", MsgBoxStyle.OkOnly, 20000, "Ok", "Cancel")
@@ -384,7 +384,7 @@ Partial Public Class Form1
 
     Private Sub txtGrad_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGrad.Leave
         Dim tmp As Double = 0
-        If Double.TryParse(txtGrad.Text, tmp) Then
+        If Double.TryParse(txtGrad.Text, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, tmp) Then
             'ok
         Else
             frmMsg.Show("Invalid Rail Gradient Value", MsgBoxStyle.OkOnly, 20000, "Ok", "Cancel")

@@ -172,10 +172,13 @@ Public Class StartTests
                        {planner.txtCant, "Invalid Rail CANT Value"},
                        {planner.txtGrad, "Invalid Rail Gradient Value"}}
                    For Each box As KeyValuePair(Of TextBox, String) In boxes
-                       Said.Clear()
-                       box.Key.Text = "1,5x"
-                       Raise(box.Key, "OnLeave")
-                       Assert.Equal(box.Value, Said.Single())
+                       ' Val, which reads the boxes, would take 1,5 as 1.
+                       For Each text As String In {"1,5x", "1,5"}
+                           Said.Clear()
+                           box.Key.Text = text
+                           Raise(box.Key, "OnLeave")
+                           Assert.Equal(box.Value, Said.Single())
+                       Next
                        box.Key.Text = "1"
                    Next
                    Said.Clear()
