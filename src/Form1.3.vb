@@ -110,7 +110,10 @@ Partial Public Class Form1
         chkCwtOut.Enabled = (dwCwtOpt <> 0)
         If dwDippReel = 1 And dwAltDipOpt = 4 Then
             Msg.Show("Planning tool does not support both Dipper and Jib Reeler", MsgBoxStyle.OkOnly, 10000, "Ok", "Cancel")
+            ' Mono closes no disabled form.
+            Me.Enabled = True
             Me.Close()
+            Exit Sub
         End If
         setValidOptions()
         If dwStabilisers = 1 Then

@@ -556,7 +556,7 @@ Recalc:
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
-        If TextBox1.Text = "891109" Then
+        If TextBox1.Text.Equals(strPassword) Then
             BtnBoomLimits.Visible = True
             pnlPasswordProtectedOptions.Visible = True
         End If

@@ -116,6 +116,8 @@ Module Module2
     Public dwStubMargin1ALLck, dwStubMargin2ALLck, dwSlewM4StubPALLck, dwSlewP4StubPALLck As Integer
     Public dbCant4Stub1Lck, dbCant4Stub2Lck, dbCant4Stub3Lck, dbCant4Stub4Lck As Double
     Public dbCant4Stub1ALLck, dbCant4Stub2ALLck, dbCant4Stub3ALLck, dbCant4Stub4ALLck As Double
+    ' The code that, typed into the box a click on the form shows, unlocks the engineer options.
+    Public strPassword As String
 
     ' user.dat: the choices the Save button keeps.
     Public dwRadMethod, dwCantGradInter, dwDualHydLimOn, dwOldTandHydLim, dwTandLift As Integer

@@ -76,6 +76,25 @@ Public Class StartTests
                    Assert.True(planner.BtnBoomLimits.Visible)
                    Assert.True(planner.pnlPasswordProtectedOptions.Visible)
                    planner.Close()
+                   Dim folder As String = SampleMachine()
+                   File.WriteAllText(Path.Combine(folder, "settings.dat"), File.ReadAllText(Path.Combine(folder, "settings.dat")).Replace("strPassword 891109", "strPassword 4711"))
+                   planner = StartPlanner(folder)
+                   planner.TextBox1.Text = "891109"
+                   Assert.False(planner.BtnBoomLimits.Visible)
+                   planner.TextBox1.Text = "4711"
+                   Assert.True(planner.BtnBoomLimits.Visible)
+                   planner.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AMachineWithBothReelersStopsAtTheStart()
+        Ui.Run(Sub()
+                   Dim folder As String = SampleMachine()
+                   File.AppendAllText(Path.Combine(folder, "data.dat"), "dwDippReel 1" & vbLf)
+                   Dim planner As Form1 = StartPlanner(folder)
+                   Assert.Equal({"Planning tool does not support both Dipper and Jib Reeler"}, Said)
+                   Assert.True(planner.IsDisposed)
                End Sub)
     End Sub
 
