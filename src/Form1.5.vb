@@ -698,6 +698,8 @@ Recalc:
         ' outstanding.
         formGraphic.ReleaseHdc(srcDC)
         destGraph.ReleaseHdc(destDC)
+        destGraph.Dispose()
+        formGraphic.Dispose()
 
         Clipboard.SetDataObject(destPic)
         frmMsg.Show("Window saved to clipboard, paste it to paint for edit or file save", Microsoft.VisualBasic.MsgBoxStyle.OkOnly, 10000, "Ok", "Cancel")
