@@ -226,7 +226,7 @@ Recalc:
         If (hgtBackrestrict = 1) Then
             lblBackRestrict.BackColor = Color.Orange
             lblBackRestrict.Text = "YES"
-            Info = " Backwards unstable" & Chr(13) & Chr(10)
+            Info = " Backwards unstable" & vbCrLf
         Else
             lblBackRestrict.BackColor = Color.LimeGreen
             lblBackRestrict.Text = "NO"
@@ -238,7 +238,7 @@ Recalc:
 
             lblHeightRestrict.BackColor = Color.Red
             lblHeightRestrict.Text = Format(hgtrestrict / 1000, "0.00")
-            Info = Info & " Height restricted " & lblHeightRestrict.Text & " m" & Chr(13) & Chr(10)
+            Info = Info & " Height restricted " & lblHeightRestrict.Text & " m" & vbCrLf
         Else
             lblHeightRestrict.BackColor = Color.LimeGreen
             lblHeightRestrict.Text = "NO"

@@ -48,8 +48,8 @@ Partial Public Class Form1
         ' tell a value that was read from one left out of an older file.
         dwStubMargin2 = NOT_IN_FILE
         dwStubMargin1Lck = NOT_IN_FILE
-        dblAltDippAlpX = 999999
-        dblAlp2X = 999999
+        dblAltDippAlpX = NOT_IN_FILE
+        dblAlp2X = NOT_IN_FILE
         DataFileRead()
         SettingsFileRead()
         UserFileRead()
@@ -89,7 +89,7 @@ Partial Public Class Form1
         If System.IO.File.Exists(strDir & "\data.dat") = False Then
             frmMsg.Show("No file data.dat to read in" & vbCrLf & strDir & "\data.dat", MsgBoxStyle.OkOnly, 10000, "Ok", "Cancel")
         End If
-        Text &= "8.87"
+        Text &= SWVERSION_PLANNER
         ' If the registry value is missing, 0 comes back and the slow option is ticked. If the key
         ' is missing, Nothing comes back and CInt turns it into 0.
         dwResult = CInt(Registry.GetValue("HKEY_CURRENT_USER\SOFTWARE\NORVINIX\PLANNER", "Faster", 0))
@@ -146,7 +146,7 @@ Partial Public Class Form1
         LblModel.Text = strModel
         LblSerNo.Text = strSerNo
         SumsFileRead()
-        lblRailGauge.Text = (dwGauge + 0).ToString("N0") & " mm"
+        lblRailGauge.Text = dwGauge.ToString("N0") & " mm"
         Try
             Dim frmStart As New StartupForm
             frmStart.ShowDialog()
@@ -357,9 +357,9 @@ Partial Public Class Form1
 
         dotted.Width = 2.5F
         If (dwSlewMax < dwSlewMin) Then
-            e.Graphics.DrawPie(dotted, 12, 32, 310, 310, dwSlewMin - 90, dwSlewMax - dwSlewMin + 360)
+            e.Graphics.DrawPie(dotted, picBox, dwSlewMin - 90, dwSlewMax - dwSlewMin + 360)
         Else
-            e.Graphics.DrawPie(dotted, 12, 32, 310, 310, dwSlewMin - 90, dwSlewMax - dwSlewMin)
+            e.Graphics.DrawPie(dotted, picBox, dwSlewMin - 90, dwSlewMax - dwSlewMin)
         End If
 
         walldot.Width = 4
