@@ -23,20 +23,18 @@ Partial Public Class Form1
      ByVal boom2Min As Integer, ByVal boom2Max As Integer, _
      ByVal boom3Min As Integer, ByVal boom3Max As Integer) _
      As eLiftState
-        Dim Beta, b1, b2, b3 As Double 'lengths of booms
-        Dim bsqd, b2sqd, b3sqd As Double 'booms squared
-        Dim z, rad As Double
+        Dim b1, b2, b3 As Double 'lengths of booms
+        Dim b2sqd, b3sqd As Double 'booms squared
+        Dim rad As Double
         Dim i As Integer
         Dim y As Double
         Dim tnc, t2nc As Double
-        Dim tCalc1, tCalc2, tCalc3 As Double
         Dim GotReach As eLiftState
         Dim rsqd As Double
 
         GotReach = eLiftState.enumUnreachable
 
         b1 = boom1Len
-        bsqd = b1 * b1
         b2 = boom2Len
         b2sqd = b2 * b2
         b3 = boom3Len
@@ -82,8 +80,6 @@ Partial Public Class Form1
                 GoTo nextloop
             End If
             rad = Math.Sqrt(rsqd)
-            ' dipperangle (BOOM 2) set Rho
-            Beta = Math.Atan2(ymax, xmax) * (180.0# / Math.PI)
 
             tnc = 2.0# * rad * b2
             If tnc = 0 Then
@@ -99,7 +95,6 @@ Partial Public Class Form1
             If y > 1.0# Then
                 GoTo nextloop
             End If
-            tCalc1 = Math.Acos(y) * (180.0# / Math.PI)
             t2nc = 2.0# * b2 * b3
             If t2nc = 0 Then
                 GoTo nextloop
@@ -195,29 +190,25 @@ nextloop:
      ByVal boom2Min As Integer, ByVal boom2Max As Integer, _
      ByVal boom3Min As Integer, ByVal boom3Max As Integer) _
      As eLiftState
-        Dim Beta, b0, b1, b2, b3 As Double 'lengths of booms
-        Dim b0sqd, b1sqd, b2sqd, b3sqd As Double 'booms squared
-        Dim z, rad As Double
+        Dim b0, b1, b2, b3 As Double 'lengths of booms
+        Dim b2sqd, b3sqd As Double 'booms squared
+        Dim rad As Double
         Dim i, j As Integer
         Dim y As Double
         Dim tnc, t2nc As Double
-        Dim tCalc1, tCalc2, tCalc3 As Double
         Dim GotReach As eLiftState
         Dim rsqd As Double
 
         GotReach = eLiftState.enumUnreachable
 
         b0 = boom0Len
-        b0sqd = b0 * b0
         b1 = boom1Len
-        b1sqd = b1 * b1
         b2 = boom2Len
         b2sqd = b2 * b2
         b3 = boom3Len
         b3sqd = b3 * b3
 
         Dim prx, pry As Double
-        Dim p2x, p2y As Double
         prx = getStarttoEndArmX(pradiusmm, pheightmm)
         pry = getStarttoEndArmY(pradiusmm, pheightmm)
         With ah
@@ -225,12 +216,10 @@ nextloop:
         End With
         ak = False
 
-        Dim xmax, ymax, zmax As Double
+        Dim xmax, ymax As Double
         Dim xbaseboom0, ybaseboom0, xbaseboom1, ybaseboom1, _
-            xtip1, ytip1, Angle0, Angle1, rrp0, rrp1 As Double
+            xtip1, ytip1, Angle0, Angle1 As Double
 
-        Dim tmaxload As Double
-        Dim tfirstsweep, tsecondsweep As Double
         Dim maxdipperload As Double = 0
         Dim maxfirstsweep As Double = 0
         Dim maxsecondsweep As Double = 0
@@ -274,7 +263,6 @@ nextloop:
                     GoTo nextloop2
                 End If
                 rad = Math.Sqrt(rsqd)
-                Beta = Math.Atan2(ymax, xmax) * (180.0# / Math.PI)
 
 
                 tnc = 2.0# * rad * b2
@@ -288,7 +276,6 @@ nextloop:
                 If y > 1.0# Then
                     GoTo nextloop2
                 End If
-                tCalc1 = Math.Acos(y) * (180.0# / Math.PI)
                 t2nc = 2.0# * b2 * b3
                 If t2nc = 0 Then
                     GoTo nextloop2
@@ -356,20 +343,10 @@ nextloop2:
     ''' alternate set when dwAltDipFit is 1.
     ''' </summary>
     Private Function DoRadHgt2Ax(ByVal pradiusmm As Double, ByVal pheightmm As Double) As eLiftState
-        Dim Beta, b1, b2 As Double 'lengths of booms
+        Dim b1, b2 As Double 'lengths of booms
         Dim w1, w2 As Double 'world angles
-        Dim z, rad As Double 'holds variables
-        Dim zmax As Double 'maximum reach
-        Dim ymax, xmax As Double 'coords of max reach location
-        Dim xbaseboom1, ybaseboom1 As Double 'base x,y coords of boom 1
-        Dim xtip1, ytip1 As Double 'tip x,y coords of boom 1
-        Dim Angle1 As Double
-        Dim i, start, stopAng, iStep As Double 'keep track
-        Dim tnc, t2nc As Double
-        Dim tCalc1, tCalc2, tCalc3 As Double
         Dim prx, pry As Double 'x,y coords for start to end
         Dim GotReach As eLiftState
-        Dim rrp1 As Double
         Dim angs As WorldAnglesStruct
 
         GotReach = eLiftState.enumUnreachable
@@ -425,7 +402,6 @@ nextloop2:
     ''' selected. The radius box is in metres and is passed in millimetres, so 12.5 becomes 12500.
     ''' </summary>
     Private Function DoRadHgt(ByVal SpotHeight As Double) As eLiftState
-        Dim inc As Double
         Dim z As eLiftState
 
         'SLEWTRIG
@@ -437,16 +413,16 @@ nextloop2:
         updates.DoBackwards() 'this calls dblMl which I don't see 
         ' This overwrites the stub back limit from StubStart on every call, before any solver
         ' reads it.
-        Module2.dblStubBack = CDbl(Val(StubStart))
+        Module2.dblStubBack = Val(StubStart)
         Module2.dblStubOff = 0
 
         If Module2.dblFb = 0 Then  '2axis
             If radJib.Checked Then
-                Return DoRadHgt3Ax(CDbl(Val(txtMaxLiftRadius.Text) * 1000), SpotHeight, _
+                Return DoRadHgt3Ax(Val(txtMaxLiftRadius.Text) * 1000, SpotHeight, _
                 Module2.dblSb, dipperLength, jibLength, Module2.dblStubMin, Module2.dblStubBack, _
                 Module2.dblDipperMin, Module2.dblDipperMax, Module2.dblAltDipperMin, Module2.dblAltDipperMax)
             Else
-                Return DoRadHgt2Ax(CDbl(Val(txtMaxLiftRadius.Text) * 1000), SpotHeight)
+                Return DoRadHgt2Ax(Val(txtMaxLiftRadius.Text) * 1000, SpotHeight)
             End If
         Else 'dblFb <> 0
             If radJib.Checked Then
@@ -468,13 +444,13 @@ nextloop2:
                     ' The target is moved in by dblAltDb + dblExtnPos and up by dblAltStep. A
                     ' three-section solve with stub, fore boom and dipper end is then run to that
                     ' shifted point.
-                    z = DoRadHgt3Ax((CDbl(Val(txtMaxLiftRadius.Text) * 1000)) - dblAltDb - dblExtnPos,
+                    z = DoRadHgt3Ax(Val(txtMaxLiftRadius.Text) * 1000 - dblAltDb - dblExtnPos,
                       SpotHeight + dblAltStep, _
                     Module2.dblSb, Module2.dblFb, getDipperEnd(), _
                       CInt(temp1), CInt(temp2), Module2.dblForeMin, Module2.dblForeMax, _
                       Module2.dblDipperMin, Module2.dblDipperMax)
                 Else
-                    z = DoRadHgt4Ax(CDbl(Val(txtMaxLiftRadius.Text) * 1000), SpotHeight, _
+                    z = DoRadHgt4Ax(Val(txtMaxLiftRadius.Text) * 1000, SpotHeight, _
                     Module2.dblSb, Module2.dblFb, dipperLength, jibLength, _
                     CInt(temp1), CInt(temp2), Module2.dblForeMin, Module2.dblForeMax, _
                     Module2.dblDipperMin, Module2.dblDipperMax, _
@@ -482,7 +458,7 @@ nextloop2:
                 End If
                 Return z
             Else
-                Return DoRadHgt3Ax(CDbl(Val(txtMaxLiftRadius.Text) * 1000), SpotHeight, _
+                Return DoRadHgt3Ax(Val(txtMaxLiftRadius.Text) * 1000, SpotHeight, _
                 Module2.dblSb, Module2.dblFb, getDipperEnd(),
                         CInt(Module2.dblStubMin), CInt(Module2.dblStubBack), CInt(Module2.dblForeMin), CInt(Module2.dblForeMax), CInt(Module2.dblDipperMin), CInt(Module2.dblDipperMax))
             End If

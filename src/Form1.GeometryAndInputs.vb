@@ -206,11 +206,9 @@ Partial Public Class Form1
     Private Sub textDegrees_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSlewMin.Validating, txtSlewMax.Validating
         Dim tb As TextBox = sender
         Dim errorMsg As String = ""
-        Dim myValue = CType(sender, TextBox).Text
-        myValue = tb.Text
         ' Cancelling keeps focus in the box until ValidAngle accepts the text. Selecting the text
         ' means retyping replaces it.
-        If Not planning.ValidAngle(myValue, errorMsg) Then
+        If Not planning.ValidAngle(tb.Text, errorMsg) Then
             e.Cancel = True
             tb.Select(0, tb.Text.Length)
             'Set the ErrorProvider error with the text to display. 

@@ -164,16 +164,11 @@ Partial Public Class Form1
         Dim j As Integer
         Dim H2 As Integer
         With Me
-            Dim dblXsx As Double
-            Dim dblYsx As Double
-            Dim dblAsx As Double
             Dim dwMin As Integer
             Dim dwStart As Integer
             Dim dwMax As Integer
             Dim Yswh As Double
             Dim Yfwh As Double
-            Dim dblXdx2 As Double
-            Dim dblYdx2 As Double
             Dim Yight As Double
             Dim Xswh As Double
             Dim Xsx As Double
@@ -186,9 +181,6 @@ Partial Public Class Form1
             H2 = CInt(dblForeMax)
             dwStart = CInt(dblDbr)
             Dim dwAltStart As Integer = CInt(dblAltDbr)
-            dblXdx2 = dblSb
-            dblYdx2 = dblFb
-            dblAsx = dblDb
             ' The height limit is typed in metres and held in mm. The dipper length for the
             ' selected dipper is taken off it, so the scan below limits the dipper pin height.
             heightlimited = CInt(Val(.txtStubStartM.Text) * 1000)
@@ -203,11 +195,11 @@ Partial Public Class Form1
                     ' example, H2 = 150 and j = 40 gives i = 10.
                     i = H2 - (180 - j)
                     Yswh = (j) * (PI / 180)
-                    Xswh = Cos(Yswh) * dblXdx2
-                    Xsx = Sin(Yswh) * dblXdx2
+                    Xswh = Cos(Yswh) * dblSb
+                    Xsx = Sin(Yswh) * dblSb
                     Yfwh = (i) * (PI / 180)
-                    Xfwh = Cos(Yfwh) * dblYdx2
-                    Xfx = Sin(Yfwh) * dblYdx2
+                    Xfwh = Cos(Yfwh) * dblFb
+                    Xfx = Sin(Yfwh) * dblFb
                     Yight = Xswh + Xfwh
                     Xight = Xsx + Xfx
                     ' The base height added to the boom rise depends on duty: road with
@@ -232,18 +224,18 @@ Partial Public Class Form1
                     Yswh = (j - 3) * (PI / 180)
                     i = H2 - (180 - j)
                     Yfwh = (i) * (PI / 180)
-                    Xswh = Cos(Yswh) * dblXdx2
-                    Xsx = Sin(Yswh) * dblXdx2
-                    Xfwh = Cos(Yfwh) * dblYdx2
-                    Xfx = Sin(Yfwh) * dblYdx2
+                    Xswh = Cos(Yswh) * dblSb
+                    Xsx = Sin(Yswh) * dblSb
+                    Xfwh = Cos(Yfwh) * dblFb
+                    Xfx = Sin(Yfwh) * dblFb
                     Yight = Xswh + Xfwh
                     Xight = Xsx + Xfx
                 End If
             Else
                 For j = dwMin To dwMax
                     Yswh = (j) * (PI / 180)
-                    Xswh = Cos(Yswh) * dblXdx2
-                    Xsx = Sin(Yswh) * dblXdx2
+                    Xswh = Cos(Yswh) * dblSb
+                    Xsx = Sin(Yswh) * dblSb
                     Yight = Xswh
                     Xight = Xsx
                     If dwRoadDuty = 1 Then
@@ -264,8 +256,8 @@ Partial Public Class Form1
                 Next j
                 If dipperheightfound Then
                     Yswh = (j - 3) * (PI / 180)
-                    Xswh = Cos(Yswh) * dblXdx2
-                    Xsx = Sin(Yswh) * dblXdx2
+                    Xswh = Cos(Yswh) * dblSb
+                    Xsx = Sin(Yswh) * dblSb
                     Yight = Xswh
                     Xight = Xsx
                 End If
@@ -449,8 +441,8 @@ Partial Public Class Form1
             dblFCantAngleR = 0
             dblGradVal = 0
         Else
-            dblCantmm = Abs(CDbl(Val(txtCant.Text)))
-            dblGradVal = Abs(CDbl(Val(txtGrad.Text)))
+            dblCantmm = Abs(Val(txtCant.Text))
+            dblGradVal = Abs(Val(txtGrad.Text))
             ' Cant is turned into an angle as asin(cant / 1435), with a fixed 1435 mm base. For
             ' example, 150 mm gives asin(0.1045), about 6.0°. A cant over 1435 makes Asin return
             ' NaN, which the next line turns into 0.

@@ -57,11 +57,7 @@ Public Class Msg
 
         ' The button and timer handlers read Showng to choose which result pair to return.
         Showng = Shown
-        Dim ret As DialogResult
-        ret = Me.ShowDialog
-
-
-        Return ret
+        Return Me.ShowDialog
     End Function
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click, TimerMsg.Tick

@@ -134,7 +134,7 @@ Module planning
 
         Dim tempBaseFileName As String = Nothing
         Dim matchingBaseFileName As String = Nothing
-        Dim currentDir As String = Directory.GetCurrentDirectory().ToString()
+        Dim currentDir As String = Directory.GetCurrentDirectory()
         Dim aFileName As String
 
         ' A three-letter type such as rtf also matches longer extensions in this search, so the
