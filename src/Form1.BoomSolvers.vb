@@ -3,11 +3,10 @@ Option Explicit On
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 #Region "Variables"
-    Dim d As Double
-    Dim ag As WorldAnglesStruct
-    Dim ah As WorldAnglesStruct
-    Dim aj As Boolean
-    Dim ak As Boolean
+    Dim angles3Ax As WorldAnglesStruct
+    Dim angles4Ax As WorldAnglesStruct
+    Dim bestFound3Ax As Boolean
+    Dim bestFound4Ax As Boolean
 #End Region
 #Region "Form Controls"
 #End Region
@@ -43,10 +42,10 @@ Partial Public Class Form1
         Dim prx, pry As Double
         prx = getStarttoEndArmX(pradiusmm, pheightmm)
         pry = getStarttoEndArmY(pradiusmm, pheightmm)
-        With ag
+        With angles3Ax
             .reachable = eLiftState.enumUnreachable
         End With
-        aj = False
+        bestFound3Ax = False
 
         Dim xmax, ymax As Double
 
@@ -100,9 +99,9 @@ Partial Public Class Form1
                 GoTo nextloop
             End If
             ':::::::::::::::SECTION EIGHT ( set boom3angle use c only) :::::::::::::::::::::::::::::::::::::::::::::::::
-            ag = canIGetThere(xmax, ymax, b2, b3, boom2Min, boom2Max, boom3Min, boom3Max, i)
+            angles3Ax = canIGetThere(xmax, ymax, b2, b3, boom2Min, boom2Max, boom3Min, boom3Max, i)
 
-            If ag.reachable = eLiftState.enumReachable Then
+            If angles3Ax.reachable = eLiftState.enumReachable Then
                 If GotReach = eLiftState.enumUnreachable Then
                     GotReach = eLiftState.enumReachable
                 End If
@@ -110,9 +109,9 @@ Partial Public Class Form1
                 If dblFb <> 0 Then
                     ' With a fore boom the angles fill slots 1 to 3. Without one, slot 2 stays
                     ' zero.
-                    planning.SetAGlobs(i, ag.angleA, ag.angleB, 0.0#)
+                    planning.SetAGlobs(i, angles3Ax.angleA, angles3Ax.angleB, 0.0#)
                 Else
-                    planning.SetAGlobs(i, 0.0#, ag.angleA, ag.angleB)
+                    planning.SetAGlobs(i, 0.0#, angles3Ax.angleA, angles3Ax.angleB)
                 End If
 
                 ' UpdatesHere must run before dblRatedCap is read below, so the capacity compared
@@ -127,12 +126,12 @@ Partial Public Class Form1
                     ' which has the higher boom 1 angle, and a pose rated at 0 is never chosen. If
                     ' none is chosen, the globals keep the last reachable pose set in the loop.
                     If dblRatedCap > maxdipperload Then
-                        aj = True
+                        bestFound3Ax = True
                         'found a solution however take the "best" solution
                         maxdipperload = dblRatedCap
                         firstsweep = i
-                        firstsweepadj = ag.angleA
-                        secondsweep = ag.angleB
+                        firstsweepadj = angles3Ax.angleA
+                        secondsweep = angles3Ax.angleB
                     End If
                 End If
             End If
@@ -140,7 +139,7 @@ nextloop:
         Next i
 
         ' that is the end of the limit jib angle
-        If aj Then
+        If bestFound3Ax Then
             ' This runs only once a best-capacity pose was found. The hook and jib cases subtract
             ' the offset angle of that segment from the final section angle.
             Select Case dwHookOn
@@ -211,10 +210,10 @@ nextloop:
         Dim prx, pry As Double
         prx = getStarttoEndArmX(pradiusmm, pheightmm)
         pry = getStarttoEndArmY(pradiusmm, pheightmm)
-        With ah
+        With angles4Ax
             .reachable = eLiftState.enumUnreachable
         End With
-        ak = False
+        bestFound4Ax = False
 
         Dim xmax, ymax As Double
         Dim xbaseboom0, ybaseboom0, xbaseboom1, ybaseboom1, _
@@ -281,9 +280,9 @@ nextloop:
                     GoTo nextloop2
                 End If
                 ':::::::::::::::SECTION EIGHT ( set boom3angle use c only) :::::::::::::::::::::::::::::::::::::::::::::::::
-                ah = canIGetThere(xmax, ymax, b2, b3, boom2Min, boom2Max, boom3Min, boom3Max, j)
+                angles4Ax = canIGetThere(xmax, ymax, b2, b3, boom2Min, boom2Max, boom3Min, boom3Max, j)
 
-                If ah.reachable = eLiftState.enumReachable Then
+                If angles4Ax.reachable = eLiftState.enumReachable Then
                     If GotReach = eLiftState.enumUnreachable Then
                         GotReach = eLiftState.enumReachable
                     End If
@@ -294,37 +293,37 @@ nextloop:
                             Dim beta2 As Double
                             beta2 = Math.Atan(dblAltStep / (dblAltDb + dblExtnPos)) * (180.0# / Math.PI)
 
-                            ' The offset goes into ah.angleB before it is stored, so both the
+                            ' The offset goes into angles4Ax.angleB before it is stored, so both the
                             ' immediate result and the saved best pose carry it. No hook or jib
                             ' offset is applied in this version.
-                            ah.angleB += beta2
+                            angles4Ax.angleB += beta2
                         Catch
                             'complete  imaginary number! and trap!
                             Return eLiftState.enumUnreachable
                         End Try
                     End If
-                    planning.SetAGlobs(i, j, ah.angleA, ah.angleB)
+                    planning.SetAGlobs(i, j, angles4Ax.angleA, angles4Ax.angleB)
                     planning.UpdatesHere()
                     If dwDualHydLimOn = 0 Then
                         'no need to look at the other angles.
                         Return GotReach
                     Else 'dwDualHydLimOn is on, so do something
                         If dblRatedCap > maxdipperload Then
-                            ak = True
+                            bestFound4Ax = True
                             'found a solution
                             maxdipperload = dblRatedCap
                             maxfirstsweep = i
                             maxsecondsweep = j
-                            maxthirdsweep = ah.angleA
-                            maxfourthsweep = ah.angleB
+                            maxthirdsweep = angles4Ax.angleA
+                            maxfourthsweep = angles4Ax.angleB
                         End If 'dblRatedCap > maxdipperload
                     End If 'dwDualHydLimOn = 0
-                End If 'ah.reachable = eLiftState.enumReachable
+                End If 'angles4Ax.reachable = eLiftState.enumReachable
 nextloop2:
             Next j
         Next i
         ' that is the end of the limit jib angle
-        If ak Then
+        If bestFound4Ax Then
             ' This reapplies the best-capacity pose so that the final UpdatesHere reflects it
             ' rather than the last pose tried.
             planning.SetAGlobs(maxfirstsweep, maxsecondsweep, maxthirdsweep, maxfourthsweep)
@@ -402,7 +401,7 @@ nextloop2:
     ''' selected. The radius box is in metres and is passed in millimetres, so 12.5 becomes 12500.
     ''' </summary>
     Private Function DoRadHgt(ByVal SpotHeight As Double) As eLiftState
-        Dim z As eLiftState
+        Dim liftState As eLiftState
 
         'SLEWTRIG
         updates.SlewTrig()
@@ -426,37 +425,37 @@ nextloop2:
             End If
         Else 'dblFb <> 0
             If radJib.Checked Then
-                Dim temp1 As Double
-                Dim temp2 As Double
-                temp1 = Module2.dblStubMin
-                temp2 = Module2.dblStubBack
+                Dim stubMin As Double
+                Dim stubBack As Double
+                stubMin = Module2.dblStubMin
+                stubBack = Module2.dblStubBack
 
                 If planning.fourboomCalcOpt = planning.eCalcOptions.longReach Then
                     ' longReach lowers the stub back limit to the midpoint of its range. For
                     ' example, min 10 and back 70 give 40. shortReach raises the minimum to that
                     ' midpoint instead.
-                    temp2 = Module2.dblStubBack - (Module2.dblStubBack - Module2.dblStubMin) / 2
+                    stubBack = Module2.dblStubBack - (Module2.dblStubBack - Module2.dblStubMin) / 2
                 End If
                 If planning.fourboomCalcOpt = planning.eCalcOptions.shortReach Then
-                    temp1 = Module2.dblStubMin + (Module2.dblStubBack - Module2.dblStubMin) / 2
+                    stubMin = Module2.dblStubMin + (Module2.dblStubBack - Module2.dblStubMin) / 2
                 End If
                 If planning.fourboomCalcOpt = planning.eCalcOptions.jibhoriz Then
                     ' The target is moved in by dblAltDb + dblExtnPos and up by dblAltStep. A
                     ' three-section solve with stub, fore boom and dipper end is then run to that
                     ' shifted point.
-                    z = DoRadHgt3Ax(Val(txtMaxLiftRadius.Text) * 1000 - dblAltDb - dblExtnPos,
+                    liftState = DoRadHgt3Ax(Val(txtMaxLiftRadius.Text) * 1000 - dblAltDb - dblExtnPos,
                       SpotHeight + dblAltStep, _
                     Module2.dblSb, Module2.dblFb, getDipperEnd(), _
-                      CInt(temp1), CInt(temp2), Module2.dblForeMin, Module2.dblForeMax, _
+                      CInt(stubMin), CInt(stubBack), Module2.dblForeMin, Module2.dblForeMax, _
                       Module2.dblDipperMin, Module2.dblDipperMax)
                 Else
-                    z = DoRadHgt4Ax(Val(txtMaxLiftRadius.Text) * 1000, SpotHeight, _
+                    liftState = DoRadHgt4Ax(Val(txtMaxLiftRadius.Text) * 1000, SpotHeight, _
                     Module2.dblSb, Module2.dblFb, dipperLength, jibLength, _
-                    CInt(temp1), CInt(temp2), Module2.dblForeMin, Module2.dblForeMax, _
+                    CInt(stubMin), CInt(stubBack), Module2.dblForeMin, Module2.dblForeMax, _
                     Module2.dblDipperMin, Module2.dblDipperMax, _
                     Module2.dblAltDipperMin, Module2.dblAltDipperMax)
                 End If
-                Return z
+                Return liftState
             Else
                 Return DoRadHgt3Ax(Val(txtMaxLiftRadius.Text) * 1000, SpotHeight, _
                 Module2.dblSb, Module2.dblFb, getDipperEnd(),

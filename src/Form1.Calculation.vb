@@ -25,10 +25,10 @@ Partial Public Class Form1
 
         lblRat.Text = "--.--"
         lblHigh.Text = " Machine Overall Max Height --.--"
-        m = "−−−"
-        n = "−−−"
-        q = "−−−"
-        s = "−−−"
+        strFtLt = "−−−"
+        strFtRt = "−−−"
+        strBkLt = "−−−"
+        strBkRt = "−−−"
         lblInfoA.Text = ""
         Info = ""
         txtResult1 = ""
@@ -100,7 +100,7 @@ Recalc:
             If dblSlewAngle >= 360 Then
                 dblSlewAngle -= 360
             End If
-            Dim dblSlewAng As Integer = dblSlewAngle
+            Dim dwSlewAng As Integer = dblSlewAngle
             dblSlewTarg = dblSlewAngle
 
             dblHeight = dblHeightMin
@@ -167,14 +167,14 @@ Recalc:
                     ' After the first pass an entry can only go from True to False, so a slew
                     ' stays safe only if it is safe in every pass.
                     If firstCalc Then
-                        Gn(dblSlewAng) = TargetLoad <= Capac
-                    ElseIf Gn(dblSlewAng) Then
-                        Gn(dblSlewAng) = TargetLoad <= Capac
+                        Gn(dwSlewAng) = TargetLoad <= Capac
+                    ElseIf Gn(dwSlewAng) Then
+                        Gn(dwSlewAng) = TargetLoad <= Capac
                     End If
                     ' The copies at +360 and +720 let the arc scan read indices up to about 994
                     ' without wrapping, so Gn must hold dblSlewAng + 720.
-                    Gn(dblSlewAng + 360) = Gn(dblSlewAng)
-                    Gn(dblSlewAng + 720) = Gn(dblSlewAng)
+                    Gn(dwSlewAng + 360) = Gn(dwSlewAng)
+                    Gn(dwSlewAng + 720) = Gn(dwSlewAng)
                     Exit Do
                 End If
 
@@ -313,16 +313,16 @@ Recalc:
             End If
 
 
-            lblstate = dblCabHeight
+            overallHeight = dblCabHeight
             If dwRoadDuty <> 1 Then
-                lblstate += (dblYsRl - dblYs)
+                overallHeight += (dblYsRl - dblYs)
             Else
                 If dwStabDuty = 1 Then
-                    lblstate += (dblYsStab - dblYs)
+                    overallHeight += (dblYsStab - dblYs)
                 End If
             End If
-            If hgtmax > lblstate Then
-                lblstate = hgtmax
+            If hgtmax > overallHeight Then
+                overallHeight = hgtmax
             End If
             lblMaxHeight.Text = Format(hgtmax / 1000, "0.00")
             lblHigh.Text = " Machine Overall Max Height " & lblMaxHeight.Text & " m"
@@ -444,18 +444,18 @@ Recalc:
             BkLt = GntoRd(1)
             BkRt = RdtoGn(1)
         End If
-        ' m, n, q and s keep "−−−" when an end is unset.
+        ' strFtLt, strFtRt, strBkLt and strBkRt keep "−−−" when an end is unset.
         If FtLt <> -1 Then
-            m = FtLt
+            strFtLt = FtLt
         End If
         If FtRt <> -1 Then
-            n = FtRt
+            strFtRt = FtRt
         End If
         If BkRt <> -1 Then
-            s = BkRt
+            strBkRt = BkRt
         End If
         If BkLt <> -1 Then
-            q = BkLt
+            strBkLt = BkLt
         End If
 
         lblArc1.Text = ""
@@ -480,24 +480,24 @@ Recalc:
             ' An arc whose two ends are equal is not shown.
             If (FtLt <> FtRt) Then
                 lblInfoA.Text = " Safe arc "
-                lblArc1.Text = "   from " & m & "° clockwise to " & n & "° slew" & termstr
+                lblArc1.Text = "   from " & strFtLt & "° clockwise to " & strFtRt & "° slew" & termstr
                 ' An arc ending between 90° and 270° goes to the bottom label.
                 If (FtRt > 90 And FtRt < 270) Then
-                    lblArcBot.Text = lblInfoA.Text & m & " - " & n
+                    lblArcBot.Text = lblInfoA.Text & strFtLt & " - " & strFtRt
                 Else
-                    lblArcTop.Text = lblInfoA.Text & m & " - " & n
+                    lblArcTop.Text = lblInfoA.Text & strFtLt & " - " & strFtRt
                 End If
 
             End If
 
             If (BkLt <> BkRt) Then
                 lblInfoA.Text = " Safe arc "
-                lblArc2.Text = "   from " & s & "° clockwise to " & q & "° slew" & termstr
+                lblArc2.Text = "   from " & strBkRt & "° clockwise to " & strBkLt & "° slew" & termstr
                 ' The back arc takes the bottom label unless the front arc already did.
                 If lblArcBot.Text = "" Then
-                    lblArcBot.Text = lblInfoA.Text & s & " - " & q
+                    lblArcBot.Text = lblInfoA.Text & strBkRt & " - " & strBkLt
                 Else
-                    lblArcTop.Text = lblInfoA.Text & s & " - " & q
+                    lblArcTop.Text = lblInfoA.Text & strBkRt & " - " & strBkLt
                 End If
                 If FtLt <> FtRt Then
                     lblInfoA.Text = " Two safe arcs"

@@ -133,7 +133,7 @@ Partial Public Class Form1
 
         Select Case dwAltDipFit
             Case 1
-                Select Case dwHookon
+                Select Case dwHookOn
                     Case 1
                         getDipperEnd = System.Math.Sqrt(dblAltDippAlpX * dblAltDippAlpX + dblAltDippAlpY * dblAltDippAlpY)
                     Case 4
@@ -144,7 +144,7 @@ Partial Public Class Form1
 
             Case Else
 
-                Select Case dwHookon
+                Select Case dwHookOn
                     Case 1
                         getDipperEnd = System.Math.Sqrt(dblAlpX * dblAlpX + dblAlpY * dblAlpY)
                     Case 4
@@ -168,7 +168,7 @@ Partial Public Class Form1
 
         ' Hook-on 2 also takes off dblQhDb. pheightmm plays no part in X.
         getStarttoEndArmX = pradiusmm - dblXs
-        If dwHookon = 2 Then
+        If dwHookOn = 2 Then
             getStarttoEndArmX -= dblQhDb
         End If
 
@@ -224,8 +224,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btn4BoomOpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn4BoomOpt.Click
-        Dim q4BptOptions As New _4BoomCalcOptions
-        q4BptOptions.ShowDialog()
+        Dim calcOptions As New _4BoomCalcOptions
+        calcOptions.ShowDialog()
         ' ShowDialog blocks, so the label picks up whatever the dialog left in fourboomCalcOpt.
         lbl4BoomOpt.Text = get4boomOptText(fourboomCalcOpt)
     End Sub

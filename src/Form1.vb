@@ -219,8 +219,8 @@ Partial Public Class Form1
 
     ' DoCalc's working values: the height it steps through (DoArm's dblHeight is the arm's own),
     ' the arc ends shown, the lowest capacity and the pose that gave it.
-    Dim m, n, q, s As String
-    Dim dblHeight, Rmin, hgtmax, mHmin, lblstate As Double
+    Dim strFtLt, strFtRt, strBkLt, strBkRt As String
+    Dim dblHeight, Rmin, hgtmax, mHmin, overallHeight As Double
     Dim SavedSlew, SavedCant, SavedGrad, SavedPreBoomA, SavedForeBoomA, SavedEitherDipperA, SavedAltDipperA As Double
     Dim Result, flagNotification As Boolean
     Dim pressureltd, hgtBackrestrict, arcfound, arcWidth, gnStart, gntmp As Integer

@@ -1,5 +1,5 @@
 Public Class Msg
-    Dim Showng As MsgBoxStyle
+    Dim ShownStyle As MsgBoxStyle
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -55,15 +55,15 @@ Public Class Msg
         End If
 
 
-        ' The button and timer handlers read Showng to choose which result pair to return.
-        Showng = Shown
+        ' The button and timer handlers read ShownStyle to choose which result pair to return.
+        ShownStyle = Shown
         Return Me.ShowDialog
     End Function
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click, TimerMsg.Tick
         ' Stopping the timer first stops a later tick from setting a second result.
         TimerMsg.Enabled = False
-        If Showng = MsgBoxStyle.YesNo Then
+        If ShownStyle = MsgBoxStyle.YesNo Then
             Me.DialogResult = Windows.Forms.DialogResult.No
         Else
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
@@ -72,7 +72,7 @@ Public Class Msg
 
     Private Sub btnOkC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOkC.Click
         TimerMsg.Enabled = False
-        If Showng = MsgBoxStyle.YesNo Then
+        If ShownStyle = MsgBoxStyle.YesNo Then
             Me.DialogResult = Windows.Forms.DialogResult.Yes
         Else
             Me.DialogResult = Windows.Forms.DialogResult.OK

@@ -42,7 +42,7 @@ Public Class StartupForm
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' OK disposes the form rather than hiding it, so it cannot be shown again.
         Me.Dispose()
     End Sub
